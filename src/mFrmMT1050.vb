@@ -445,6 +445,9 @@ Partial Public Class mFrmMT1050
 
             .gudtラジオボックス項目Data(C_ﾗｼﾞｵ3).mblnchkNm1_Chk = True
 
+            'コマンドライン
+            subCommand_処理()
+
             ' ShowDialog blocks until the dialog closes. Closing this startup form then ends
             ' Application.Run and raises FormClosed.
             .ShowDialog()
