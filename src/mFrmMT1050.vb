@@ -153,6 +153,9 @@ Partial Public Class mFrmMT1050
 
         Dim clmYUDO(0) As DataColumn
 
+        ' Mono は無効(Enabled = False)のフォームを閉じないため、終了できるようにする
+        Me.Enabled = True
+
         gstrAPL_PATH = System.Windows.Forms.Application.StartupPath
         gobjCommDB.mstrPATH = gstrAPL_PATH
 
