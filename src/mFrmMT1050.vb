@@ -153,9 +153,6 @@ Partial Public Class mFrmMT1050
 
         Dim clmYUDO(0) As DataColumn
 
-        ' Mono は無効(Enabled = False)のフォームを閉じないため、終了できるようにする
-        Me.Enabled = True
-
         gstrAPL_PATH = System.Windows.Forms.Application.StartupPath
         gobjCommDB.mstrPATH = gstrAPL_PATH
 
@@ -275,6 +272,7 @@ Partial Public Class mFrmMT1050
         mstrCommand = Command()
 
         subXml_画面定義_Read()
+        If Me.IsDisposed Then Exit Sub
 
         gobjSystm.subシステム_Clear_All()
         ' Clearing first and then setting only the company code leaves row 0 with that code and
@@ -305,6 +303,8 @@ Partial Public Class mFrmMT1050
     ' 機能      : フォームオープン時、ポインタをセット                                          '
     '-----------------------------------------------------------------------'
     Private Sub FrmMT1050_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+
+        If Me.IsDisposed Then Exit Sub  ' Mono は Load で閉じたフォームにも Shown を起こす
 
         'ヘッダーのタイトルを設定
         With gFrmﾌﾟﾘﾝﾄ範囲
@@ -454,6 +454,7 @@ Partial Public Class mFrmMT1050
             ' ShowDialog blocks until the dialog closes. Closing this startup form then ends
             ' Application.Run and raises FormClosed.
             .ShowDialog()
+            Me.Enabled = True   ' Mono は無効のフォームを閉じない
             Me.Close()
         End With
 
@@ -554,7 +555,8 @@ Partial Public Class mFrmMT1050
                 End If
                 clsMsg = Nothing
                 sr.Close()
-                ' Close returns normally, so the rest of the Load handler still runs after this.
+                ' Close returns normally; Load then stops, as the form is closed.
+                Me.Enabled = True   ' Mono は無効のフォームを閉じない
                 Me.Close()
             End Try
         Else

@@ -1,4 +1,8 @@
 Imports System.Reflection
+Imports System.Runtime.CompilerServices
+
+' テストは画面定義・設定ファイルを共有するため順に走らせる
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
 ''' テスト用: プログラムを Main と同じ道で起動し(共通変数は作り直す)、UI スレッド上で手順を進める。
@@ -7,6 +11,38 @@ Imports System.Reflection
 Public Module ProgramDriver
 
     Public Const C_TIMEOUT_SEC As Integer = 90
+    Private Const C_ENV As String = "MT1050_TEST"
+
+    ''' <summary>
+    ''' プログラムは exe の場所(Application.StartupPath)の INI を読むため、テストはこの exe を子プロセス
+    ''' (mono)で起動して走らせる。親プロセスでは呼び出したテストを子で実行し、成否を確かめて True を
+    ''' 返す。子プロセスでは False を返し、テストの本体がそのまま走る。strArgs はコマンドライン。
+    ''' </summary>
+    Public Function ChildRun(ByVal objTest As Object, Optional ByVal strArgs As String = "", <CallerMemberName> Optional ByVal strName As String = "") As Boolean
+        If Environment.GetEnvironmentVariable(C_ENV) IsNot Nothing Then Return False
+        Dim psi As New ProcessStartInfo("mono", """" & New Uri(GetType(Driver).Assembly.CodeBase).LocalPath & """ " & strArgs) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True}
+        psi.EnvironmentVariables(C_ENV) = objTest.GetType.FullName & ":" & strName
+        Using prc As Process = Process.Start(psi)
+            Dim strOut As String = prc.StandardOutput.ReadToEnd
+            prc.WaitForExit()
+            Assert.True(prc.ExitCode = 0, strOut)
+        End Using
+        Return True
+    End Function
+
+    <STAThread>
+    Public Sub Main()
+        Dim strTest() As String = Environment.GetEnvironmentVariable(C_ENV).Split(":"c)
+        Dim typTest As Type = GetType(Driver).Assembly.GetType(strTest(0))
+        Try
+            typTest.GetMethod(strTest(1)).Invoke(Activator.CreateInstance(typTest), Nothing)
+            Environment.Exit(0)
+        Catch ex As TargetInvocationException
+            Console.WriteLine(ex.InnerException.ToString)
+            Environment.Exit(1)
+        End Try
+    End Sub
 
     Public Class Driver
         Friend ReadOnly mSteps As New Queue(Of KeyValuePair(Of Func(Of Boolean), Action))
@@ -61,6 +97,16 @@ Public Module ProgramDriver
         Return frm.Text
     End Function
 
+    ''' <summary>メッセージマスタの文言(プログラムと同じ設定ファイルとDBから)。</summary>
+    Public Function fncMSG(ByVal intNo As Integer) As String
+        Dim obj As New clsCommDB.mclsCommDB With {.mstrPATH = Application.StartupPath}
+        obj.pfc共通開始(Nothing)
+        obj.pfcDBOpen()
+        obj.FncGET_MSG(intNo, intNo)
+        obj.mcnnMate.Close()
+        Return obj.mstrMsg_1
+    End Function
+
     ''' <summary>共通変数を作り直す(FormClosed が Nothing にするため)。</summary>
     Public Sub subNewGlobals(Optional ByVal objCommDB As clsCommDB.mclsCommDB = Nothing)
         gobjCommDB = If(objCommDB, New clsCommDB.mclsCommDB)
@@ -110,10 +156,10 @@ Public Module ProgramDriver
                     Next
                     Exit Sub
                 End If
-                If drv.mSteps.Count = 0 OrElse Not drv.mSteps.Peek.Key() Then Exit Sub
+                If drv.mSteps.Count = 0 OrElse Not drv.mSteps.Peek.Key.Invoke() Then Exit Sub
                 Dim stp = drv.mSteps.Dequeue
                 Try
-                    stp.Value()
+                    stp.Value.Invoke()
                 Catch ex As Exception
                     drv.Errors.Add(ex)
                 End Try
