@@ -149,24 +149,24 @@ Partial Public Class mFrmMT1050
     ''' <remarks></remarks>
     Private Function fncCSV_Write_Title() As Boolean
 
-        Dim strTitle As String = "年度,店舗,店舗名称,"
+        Dim strTitle As String = "店舗,店舗名称,"
 
         ' The From date is parsed separately for each heading. Text that is not a date throws
         ' here. Headings run oldest first, matching the order of fncSetData(12) through
         ' fncSetData(1).
-        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -12) & "月,"    '一番古い月
-        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -11) & "月,"
-        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -10) & "月,"
-        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -9) & "月,"
-        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -8) & "月,"
-        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -7) & "月,"
-        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -6) & "月,"
-        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -5) & "月,"
-        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -4) & "月,"
-        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -3) & "月,"
-        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -2) & "月,"
-        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -1) & "月,"   '最新の月
-        strTitle = strTitle & "合計,"
+        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -11) & "月,,,"    '一番古い月
+        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -10) & "月,,,"
+        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -9) & "月,,,"
+        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -8) & "月,,,"
+        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -7) & "月,,,"
+        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -6) & "月,,,"
+        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -5) & "月,,,"
+        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -4) & "月,,,"
+        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -3) & "月,,,"
+        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -2) & "月,,,"
+        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), -1) & "月,,,"
+        strTitle = strTitle & fnc月取得(CType(gFrmﾌﾟﾘﾝﾄ範囲.txt日付From.Text, Date), 0) & "月,,,"   '最新の月
+        strTitle = strTitle & "合計,,"
 
         If gobjCommDB.pfcCSV_Write_Item(gstrPGMID, True, strTitle) = True Then
             fncCSV_Write_Title = True
@@ -238,20 +238,18 @@ Partial Public Class mFrmMT1050
 
             End If
 
-            strBuff = strBuff & drw("KYAKU").ToString() & ","
-            strBuff = strBuff & drw("NAME").ToString() & ","
-            strBuff = strBuff & fncSetData(drw, 12)            '１２ヶ月前
-            strBuff = strBuff & fncSetData(drw, 11)            '1１ヶ月前
-            strBuff = strBuff & fncSetData(drw, 10)            '1０ヶ月前
-            strBuff = strBuff & fncSetData(drw, 9)             '９ヶ月前
-            strBuff = strBuff & fncSetData(drw, 8)             '８ヶ月前
-            strBuff = strBuff & fncSetData(drw, 7)             '７ヶ月前
-            strBuff = strBuff & fncSetData(drw, 6)             '６ヶ月前
-            strBuff = strBuff & fncSetData(drw, 5)             '５ヶ月前
-            strBuff = strBuff & fncSetData(drw, 4)             '４ヶ月前
-            strBuff = strBuff & fncSetData(drw, 3)             '３ヶ月前
-            strBuff = strBuff & fncSetData(drw, 2)             '２ヶ月前
-            strBuff = strBuff & fncSetData(drw, 1)             '１ヶ月前
+            strBuff = strBuff & fncSetData(drw, 12)            '１１ヶ月前
+            strBuff = strBuff & fncSetData(drw, 11)            '１０ヶ月前
+            strBuff = strBuff & fncSetData(drw, 10)            '９ヶ月前
+            strBuff = strBuff & fncSetData(drw, 9)             '８ヶ月前
+            strBuff = strBuff & fncSetData(drw, 8)             '７ヶ月前
+            strBuff = strBuff & fncSetData(drw, 7)             '６ヶ月前
+            strBuff = strBuff & fncSetData(drw, 6)             '５ヶ月前
+            strBuff = strBuff & fncSetData(drw, 5)             '４ヶ月前
+            strBuff = strBuff & fncSetData(drw, 4)             '３ヶ月前
+            strBuff = strBuff & fncSetData(drw, 3)             '２ヶ月前
+            strBuff = strBuff & fncSetData(drw, 2)             '１ヶ月前
+            strBuff = strBuff & fncSetData(drw, 1)             '当月
             strBuff = strBuff & fncSetData(drw, 0)             '合計
 
             'ＣＳＶファイル書込み
@@ -285,16 +283,16 @@ Partial Public Class mFrmMT1050
         Dim strKYAKUSUU As String
         Dim strURKEI As String
 
-        ' Index 0 selects the total columns, which have no suffix. Indexes 1-12 select suffixed
-        ' columns such as KOSU_12 or URKEI_1.
+        ' Index 0 selects the ALL_ _TOTAL columns. Indexes 1-12 select the two-digit slots such as
+        ' ALL_KOSU_12 or ALL_URKEI_01, slot nn being nn-1 months before the entered date.
         If intIdx = 0 Then
-            strKOSU = "KOSU"
-            strURKEI = "URKEI"
-            strKYAKUSUU = "KYAKUSUU"
+            strKOSU = "ALL_KOSU_TOTAL"
+            strURKEI = "ALL_URKEI_TOTAL"
+            strKYAKUSUU = "ALL_KSUU_TOTAL"
         Else
-            strKOSU = "KOSU_" & Format(intIdx, "#0")
-            strURKEI = "URKEI_" & Format(intIdx, "#0")
-            strKYAKUSUU = "KYAKUSUU_" & Format(intIdx, "#0")
+            strKOSU = "ALL_KOSU_" & Format(intIdx, "00")
+            strURKEI = "ALL_URKEI_" & Format(intIdx, "00")
+            strKYAKUSUU = "ALL_KSUU_" & Format(intIdx, "00")
         End If
 
         '数値整形

@@ -156,6 +156,8 @@ Namespace Frmプリント範囲
 
         '画面定義から項目・チェック・ラジオを配置する
         Private Sub mFrmプリント範囲_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+            '担当者 = 設定ファイルの担当者(F13 で変更、F1 で呼出し側へ返す)
+            glngIni担当者 = gobjCommDB.Xml初期設定.Xml担当者
             '基準日 = DBの当日
             gobjCommDB.pfcGetSysdate()
             Dim str基準日 As String = Format(gobjCommDB.mintSYSDATE, "0000/00/00")

@@ -69,10 +69,18 @@ Public Module ProgramDriver
                    End Sub)
         End Sub
 
-        ''' <summary>プリント範囲画面へキーを押す(KeyPreview の KeyDown)。</summary>
-        Public Sub PressKey(ByVal key As Keys)
+        ''' <summary>番号入力のダイアログ(パスワード、担当者)を待ち、入力して OK を押す。</summary>
+        Public Sub Answer(Of T As FrmPassWord.mFrmPassWord)(ByVal strText As String)
+            OnForm(Of T)(Sub(frm)
+                             frm.txtPassWord.Text = strText
+                             frm.btnOK.PerformClick()
+                         End Sub)
+        End Sub
+
+        ''' <summary>フォーム(既定はプリント範囲画面)へキーを押す(KeyPreview の KeyDown)。</summary>
+        Public Sub PressKey(ByVal key As Keys, Optional ByVal frm As Form = Nothing)
             GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance) _
-                .Invoke(gFrmﾌﾟﾘﾝﾄ範囲, New Object() {New KeyEventArgs(key)})
+                .Invoke(If(frm, gFrmﾌﾟﾘﾝﾄ範囲), New Object() {New KeyEventArgs(key)})
         End Sub
     End Class
 
@@ -144,12 +152,14 @@ Public Module ProgramDriver
 
         Dim sw As Stopwatch = Stopwatch.StartNew
         Dim tmr As New Timer With {.Interval = 100}
+        Dim ctlPost As New Control
+        ctlPost.CreateControl()
         Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) drv.Errors.Add(e.Exception)
         AddHandler Application.ThreadException, onError
         AddHandler tmr.Tick,
             Sub()
                 If sw.Elapsed.TotalSeconds > C_TIMEOUT_SEC OrElse drv.Errors.Count > 0 Then
-                    If drv.Errors.Count = 0 Then drv.Errors.Add(New TimeoutException("steps left: " & drv.mSteps.Count))
+                    If drv.Errors.Count = 0 Then drv.Errors.Add(New TimeoutException("steps left: " & drv.mSteps.Count & " forms: " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType.Name & If(f.Visible, "+", "-")))))
                     tmr.Stop()
                     For Each frm As Form In Application.OpenForms.Cast(Of Form).Reverse.ToList
                         frm.Close()
@@ -158,11 +168,14 @@ Public Module ProgramDriver
                 End If
                 If drv.mSteps.Count = 0 OrElse Not drv.mSteps.Peek.Key.Invoke() Then Exit Sub
                 Dim stp = drv.mSteps.Dequeue
-                Try
-                    stp.Value.Invoke()
-                Catch ex As Exception
-                    drv.Errors.Add(ex)
-                End Try
+                ' Mono のタイマーは Tick の中でモーダルに入ると止まるため、手順はメッセージで走らせる
+                ctlPost.BeginInvoke(Sub()
+                                        Try
+                                            stp.Value.Invoke()
+                                        Catch ex As Exception
+                                            drv.Errors.Add(ex)
+                                        End Try
+                                    End Sub)
             End Sub
         tmr.Start()
         Try

@@ -9,8 +9,10 @@ Public Class StartTests
     Public Sub 起動するとプリント範囲画面が画面定義の既定値で出る()
         If ChildRun(Me) Then Return
         File.Delete(mstr画面定義)
+        Dim str担当者 As String = Nothing
         RunProgram(Sub(d) d.OnForm(Of mFrmプリント範囲)(
             Sub(f)
+                str担当者 = f.CntHP.mcntHP_NAME(8)
                 Assert.Equal("売 上 分 析 表", f.CntHP.mcntHP_NAME(0))
                 Assert.Equal(gstrName, f.CntHP.mcntHP_NAME(1))
                 Assert.Equal(gstrVER, f.CntHP.mcntHP_NAME(2))
@@ -23,9 +25,13 @@ Public Class StartTests
                              {1, 5, 6, 7, 8}.Select(Function(i) f.CntFP.mcntFPstrB_NAME(i)).ToArray)
                 d.PressKey(Keys.F1)
             End Sub))
-        ' 初回起動で書いた画面定義を次の起動で読む
+        ' 初回起動で書いた画面定義を次の起動で読む。担当者は F1 で書き戻したまま。
         Assert.True(File.Exists(mstr画面定義))
-        RunProgram(Sub(d) d.OnForm(Of mFrmプリント範囲)(Sub(f) d.PressKey(Keys.F1)))
+        RunProgram(Sub(d) d.OnForm(Of mFrmプリント範囲)(
+            Sub(f)
+                Assert.Equal(str担当者, f.CntHP.mcntHP_NAME(8))
+                d.PressKey(Keys.F1)
+            End Sub))
     End Sub
 
     <Fact>
