@@ -47,8 +47,8 @@ Public Module ModMT1050_Main
 
 #Region "画面定義"
     Public gudt項目Data(20) As Frmプリント範囲.mFrmプリント範囲.udt項目Data
-    Public gudtチェックボックス項目Data(2) As Frmプリント範囲.mFrmプリント範囲.udtチェックボックス項目Data
-    Public gudtラジオボックス項目Data(3) As Frmプリント範囲.mFrmプリント範囲.udtラジオボックス項目Data
+    Public gudtチェックボックス項目Data(2) As Frmプリント範囲.mFrmプリント範囲.udtボックス項目Data
+    Public gudtラジオボックス項目Data(3) As Frmプリント範囲.mFrmプリント範囲.udtボックス項目Data
     Public gudtCommandData(5) As Frmプリント範囲.mFrmプリント範囲.udtCommandData
 
     Public Structure udt帳票ヘッダー項目Data

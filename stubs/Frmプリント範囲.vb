@@ -24,46 +24,7 @@ Namespace Frmプリント範囲
             Dim mstrMemo2 As String
         End Structure
 
-        Public Structure udtチェックボックス項目Data
-            Dim mintFlag As Integer
-            Dim mstrGbxNm As String
-            Dim mintLocationX As Integer
-            Dim mintLocationY As Integer
-            Dim mintSizeWidth As Integer
-            Dim mintSizeHeight As Integer
-            Dim mblnchkNm1Flag As Boolean
-            Dim mintchkNm1_X As Integer
-            Dim mintchkNm1_Y As Integer
-            Dim mstrchkNm1 As String
-            Dim mblnchkNm1_Chk As Boolean
-            Dim mblnchkNm2Flag As Boolean
-            Dim mintchkNm2_X As Integer
-            Dim mintchkNm2_Y As Integer
-            Dim mstrchkNm2 As String
-            Dim mblnchkNm2_Chk As Boolean
-            Dim mblnchkNm3Flag As Boolean
-            Dim mintchkNm3_X As Integer
-            Dim mintchkNm3_Y As Integer
-            Dim mstrchkNm3 As String
-            Dim mblnchkNm3_Chk As Boolean
-            Dim mblnchkNm4Flag As Boolean
-            Dim mintchkNm4_X As Integer
-            Dim mintchkNm4_Y As Integer
-            Dim mstrchkNm4 As String
-            Dim mblnchkNm4_Chk As Boolean
-            Dim mblnchkNm5Flag As Boolean
-            Dim mintchkNm5_X As Integer
-            Dim mintchkNm5_Y As Integer
-            Dim mstrchkNm5 As String
-            Dim mblnchkNm5_Chk As Boolean
-            Dim mblnchkNm6Flag As Boolean
-            Dim mintchkNm6_X As Integer
-            Dim mintchkNm6_Y As Integer
-            Dim mstrchkNm6 As String
-            Dim mblnchkNm6_Chk As Boolean
-        End Structure
-
-        Public Structure udtラジオボックス項目Data
+        Public Structure udtボックス項目Data   'チェックボックス・ラジオボックスのグループ
             Dim mintFlag As Integer
             Dim mstrGbxNm As String
             Dim mintLocationX As Integer
@@ -110,8 +71,8 @@ Namespace Frmプリント範囲
 
         Public mstr画面定義_File As String
         Public gudtCommandData() As udtCommandData
-        Public gudtチェックボックス項目Data() As udtチェックボックス項目Data
-        Public gudtラジオボックス項目Data() As udtラジオボックス項目Data
+        Public gudtチェックボックス項目Data() As udtボックス項目Data
+        Public gudtラジオボックス項目Data() As udtボックス項目Data
         Public gudt項目Data() As udt項目Data
         Public gobjCommDB As clsCommDB.mclsCommDB
         Public mcnnMate As Npgsql.NpgsqlConnection
