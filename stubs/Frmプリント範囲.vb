@@ -161,7 +161,7 @@ Namespace Frmプリント範囲
         End Sub
 
         'グループボックスと其の中のボックス(chkG_N / rbnG_N)を置く。d はチェックかラジオの定義
-        Private Sub subグループ配置(ByVal d As Object, ByVal strPre As String, ByVal intG As Integer)
+        Private Sub subグループ配置(ByVal d As udtボックス項目Data, ByVal strPre As String, ByVal intG As Integer)
             If d.mintFlag <> 1 Then Return
             Dim gbx As New GroupBox
             gbx.Text = d.mstrGbxNm.Trim
