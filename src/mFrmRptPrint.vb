@@ -72,6 +72,9 @@ Public Class mFrmRptPrint
 
                 End If
 
+                ' Mono ignores Close in Load while the window manager still reports the modal print
+                ' range screen as active. DialogResult closes a modal form without that check.
+                Me.DialogResult = DialogResult.Cancel
                 Me.Close()
 
                 gobjCommDB.psbログ出力("mFrmRptPrint," & _
@@ -91,6 +94,7 @@ Public Class mFrmRptPrint
                 BISHelp.Run()
                 ' The PDF is written to the path held in mstrCSV_Write_File_Name.
                 PdfExport1.Export(BISHelp.Document, gobjCommDB.mstrCSV_Write_File_Name)
+                Me.DialogResult = DialogResult.Cancel   ' As in case 2, for Mono.
                 Me.Close()
 
                 '**ログ**
