@@ -37,6 +37,7 @@ Partial Public Class mFrmMT1050
                 Case C_F設定
                     Frmﾌﾟﾘﾝﾄ範囲_Set = New FrmMT1050_設定
                     Frmﾌﾟﾘﾝﾄ範囲_Set.ShowDialog()
+                    Frmﾌﾟﾘﾝﾄ範囲_Set.Dispose()    ' Owns its message box (see FrmMT1050_Shown)
                     Frmﾌﾟﾘﾝﾄ範囲_Set = Nothing
                     .CntFP.cntsubFP_Disp(1)
                     '-----------------------

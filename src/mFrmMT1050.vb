@@ -454,6 +454,9 @@ Partial Public Class mFrmMT1050
             ' ShowDialog blocks until the dialog closes. Closing this startup form then ends
             ' Application.Run and raises FormClosed.
             .ShowDialog()
+            ' Mono keeps a message box owned by this screen undisposed; at exit its finalizer lays the
+            ' screen out again, with fonts that may already be finalized. Disposed here, it is not.
+            .Dispose()
             Me.Enabled = True   ' Mono は無効のフォームを閉じない
             Me.Close()
         End With

@@ -47,6 +47,7 @@ Public Module ProgramDriver
     Public Class Driver
         Friend ReadOnly mSteps As New Queue(Of KeyValuePair(Of Func(Of Boolean), Action))
         Public ReadOnly Messages As New List(Of String)
+        Public ReadOnly MessageForms As New List(Of Form)
         Public ReadOnly Errors As New List(Of Exception)
 
         Public Sub [When](ByVal cond As Func(Of Boolean), ByVal act As Action)
@@ -64,6 +65,7 @@ Public Module ProgramDriver
                        Dim frm As Form = MessageForm()
                        Dim strText As String = MessageText(frm)
                        Messages.Add(strText)
+                       MessageForms.Add(frm)
                        frm.Close()
                        If act IsNot Nothing Then act(strText)
                    End Sub)

@@ -34,6 +34,30 @@ Public Class StartTests
             End Sub))
     End Sub
 
+    ' メッセージボックス(15)の後の F1。終了時に Finalize が落ちた順(画面のフォントが先、画面を Owner
+    ' に持つメッセージボックスが後)をここで作る。画面が破棄されていなければ画面のレイアウトで落ちる
+    <Fact>
+    Public Sub メッセージボックスの後のF1で落ちずに終わる()
+        If ChildRun(Me) Then Return
+        Dim fnt As Font = Nothing
+        Dim blnDone As Boolean = False
+        Dim drv = RunProgram(Sub(d)
+                                 d.OnForm(Of mFrmプリント範囲)(Sub(f)
+                                                                 fnt = f.Font
+                                                                 f.txt店舗From.Text = "4"
+                                                                 f.txt店舗To.Text = "4"
+                                                                 f.BeginInvoke(New Action(Sub()
+                                                                                              d.PressKey(Keys.F8)
+                                                                                              blnDone = True
+                                                                                          End Sub))
+                                                             End Sub)
+                                 d.OnMessage()
+                                 d.When(Function() blnDone, Sub() d.PressKey(Keys.F1))
+                             End Sub)
+        fnt.Dispose()
+        drv.MessageForms.Single.Dispose()
+    End Sub
+
     <Fact>
     Public Sub 壊れた画面定義はメッセージ90で終わる()
         If ChildRun(Me) Then Return
