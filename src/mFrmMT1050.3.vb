@@ -229,8 +229,9 @@ Partial Public Class mFrmMT1050
                 If gFrmﾌﾟﾘﾝﾄ範囲.fncTenpo_Nm_Get(CType(drw("TENPO"), Integer)) = "" Then
                     With gobjCommDB
                         If .FncGET_MSG(87, 87) = True Then
-                            strBuff = strBuff & .mstrMsg_1 & ","
+                            strBuff = strBuff & .mstrMsg_1
                         End If
+                        strBuff = strBuff & ","
                     End With
                 Else
                     strBuff = strBuff & gFrmﾌﾟﾘﾝﾄ範囲.fncTenpo_Nm_Get(CType(drw("TENPO"), Integer)) & ","

@@ -132,7 +132,7 @@ Partial Public Class mFrmMT1050
 
         '集計明細 単純集計
         sub集計明細_共通項目作成()
-        objFrm.CntFP.mcntFPintPbar(PBAR_VAL_VAL) = 2
+        objFrm.CntFP.mcntFPintPbar(PBAR_VAL_VAL) = 3
         objFrm.CntFP.cntsubFP_Disp(PBAR_REWRITE)
         With gFrm集計明細
             .gPara基本(1).lngFrom = gobj日付管理.mintStart月日付
