@@ -279,7 +279,7 @@ Partial Public Class mFrmMT1050
 
         '集計明細 単純集計
         sub集計明細_共通項目作成()
-        objFrm.CntFP.mcntFPintPbar(PBAR_VAL_VAL) = C_得意先
+        objFrm.CntFP.mcntFPintPbar(PBAR_VAL_VAL) = 10
         objFrm.CntFP.cntsubFP_Disp(PBAR_REWRITE)
         With gFrm集計明細
             .gPara基本(1).lngFrom = gobj日付管理.mintStart月日付
@@ -302,7 +302,7 @@ Partial Public Class mFrmMT1050
         subdtbData_To_dtbMain_Syori(30)
 
         '日付-6か月
-        objFrm.CntFP.mcntFPintPbar(PBAR_VAL_VAL) = C_担当者
+        objFrm.CntFP.mcntFPintPbar(PBAR_VAL_VAL) = 11
         objFrm.CntFP.cntsubFP_Disp(PBAR_REWRITE)
 
         dtWork = CDate(objFrm.txt日付From.Text)
@@ -352,7 +352,7 @@ Partial Public Class mFrmMT1050
         '集計明細 単純集計
         sub集計明細_共通項目作成()
 
-        objFrm.CntFP.mcntFPintPbar(PBAR_VAL_VAL) = C_ﾚﾎﾟｰﾄ
+        objFrm.CntFP.mcntFPintPbar(PBAR_VAL_VAL) = 14
         objFrm.CntFP.cntsubFP_Disp(PBAR_REWRITE)
         With gFrm集計明細
             .gPara基本(1).lngFrom = gobj日付管理.mintStart月日付
@@ -375,7 +375,7 @@ Partial Public Class mFrmMT1050
         subdtbData_To_dtbMain_Syori(32)
 
         '日付-8か月
-        objFrm.CntFP.mcntFPintPbar(PBAR_VAL_VAL) = C_レジ
+        objFrm.CntFP.mcntFPintPbar(PBAR_VAL_VAL) = 15
         objFrm.CntFP.cntsubFP_Disp(PBAR_REWRITE)
 
         dtWork = CDate(objFrm.txt日付From.Text)
@@ -411,7 +411,7 @@ Partial Public Class mFrmMT1050
         subdtbData_To_dtbMain_Syori(33)
 
         '日付-9か月
-        objFrm.CntFP.mcntFPintPbar(PBAR_VAL_VAL) = C_F設定
+        objFrm.CntFP.mcntFPintPbar(PBAR_VAL_VAL) = 17
         objFrm.CntFP.cntsubFP_Disp(PBAR_REWRITE)
 
         dtWork = CDate(objFrm.txt日付From.Text)
@@ -437,7 +437,7 @@ Partial Public Class mFrmMT1050
         End With
 
         '店舗/9か月/今回日付
-        subdtbData_To_dtbMain_Syori(C_得意先)
+        subdtbData_To_dtbMain_Syori(10)
 
         '■会員数(項目：9か月前1日時点、日付：今回日付)
         gobjKmf.mintKaisya = gintIni会社
@@ -473,7 +473,7 @@ Partial Public Class mFrmMT1050
         End With
 
         '店舗/10か月/今回日付
-        subdtbData_To_dtbMain_Syori(C_担当者)
+        subdtbData_To_dtbMain_Syori(11)
 
         '■会員数(項目：10か月前1日時点、日付：今回日付)
         gobjKmf.mintKaisya = gintIni会社
@@ -590,7 +590,7 @@ Partial Public Class mFrmMT1050
         End With
 
         '店舗/1か月/今回日付
-        subdtbData_To_dtbMain_Syori(C_ﾚﾎﾟｰﾄ)
+        subdtbData_To_dtbMain_Syori(14)
 
         '■新規会員数(項目：1か月前1日時点、日付：今回日付)
         gobjKmf.mintKaisya = gintIni会社
@@ -626,7 +626,7 @@ Partial Public Class mFrmMT1050
         End With
 
         '店舗/2か月/今回日付
-        subdtbData_To_dtbMain_Syori(C_レジ)
+        subdtbData_To_dtbMain_Syori(15)
 
         '■新規会員数(項目：2か月前1日時点、日付：今回日付)
         gobjKmf.mintKaisya = gintIni会社
@@ -698,7 +698,7 @@ Partial Public Class mFrmMT1050
         End With
 
         '店舗/4か月/今回日付
-        subdtbData_To_dtbMain_Syori(C_F設定)
+        subdtbData_To_dtbMain_Syori(17)
 
         '■新規会員数(項目：4か月前1日時点、日付：今回日付)
         gobjKmf.mintKaisya = gintIni会社
@@ -1006,7 +1006,7 @@ Partial Public Class mFrmMT1050
             With gobjCommDB
                 ' The message is shown only if the lookup returns True. Focus is moved and the bar
                 ' is reset even when the lookup fails.
-                If .FncGET_MSG(C_レジ, C_レジ) = True Then
+                If .FncGET_MSG(15, 15) = True Then
                     MsgBox(.mstrMsg_1)
                 End If
             End With

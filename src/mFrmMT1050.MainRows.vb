@@ -11,10 +11,6 @@ Partial Public Class mFrmMT1050
     Inherits System.Windows.Forms.Form
 
 #Region "定数定義"
-    ''' <summary>
-    ''' These constants are passed to subRowData_Syori in place of the matching Case literals and
-    ''' must keep equal values; changing one sends that case's rows through a different type.
-    ''' </summary>
     Private Const C_F設定 As Integer = 17
     Private Const C_ﾚﾎﾟｰﾄ As Integer = 14
     Private Const C_レジ As Integer = 15
@@ -33,8 +29,7 @@ Partial Public Class mFrmMT1050
         Dim intIdx As Integer
         Dim Count As Integer
         With gFrm集計明細
-            ' Every branch hands its own type number to subRowData_Syori. The constant names in
-            ' cases 10, 11, 14, 15 and 17 carry the same values as their Case labels.
+            ' Every branch hands its own type number to subRowData_Syori.
             Select Case Type
                 Case Is = 1
                     ' Count is read once before the loop, so the source table must not gain or
@@ -86,12 +81,12 @@ Partial Public Class mFrmMT1050
                 Case 10
                     Count = .gudtOutTable_1.Rows.Count
                     For intIdx = 0 To Count - 1
-                        Call subRowData_Syori(C_得意先, .gudtOutTable_1.Rows(intIdx))
+                        Call subRowData_Syori(10, .gudtOutTable_1.Rows(intIdx))
                     Next intIdx
                 Case 11
                     Count = .gudtOutTable_1.Rows.Count
                     For intIdx = 0 To Count - 1
-                        Call subRowData_Syori(C_担当者, .gudtOutTable_1.Rows(intIdx))
+                        Call subRowData_Syori(11, .gudtOutTable_1.Rows(intIdx))
                     Next intIdx
                 Case 12
                     Count = .gudtOutTable_1.Rows.Count
@@ -106,12 +101,12 @@ Partial Public Class mFrmMT1050
                 Case 14
                     Count = .gudtOutTable_1.Rows.Count
                     For intIdx = 0 To Count - 1
-                        Call subRowData_Syori(C_ﾚﾎﾟｰﾄ, .gudtOutTable_1.Rows(intIdx))
+                        Call subRowData_Syori(14, .gudtOutTable_1.Rows(intIdx))
                     Next intIdx
                 Case 15
                     Count = .gudtOutTable_1.Rows.Count
                     For intIdx = 0 To Count - 1
-                        Call subRowData_Syori(C_レジ, .gudtOutTable_1.Rows(intIdx))
+                        Call subRowData_Syori(15, .gudtOutTable_1.Rows(intIdx))
                     Next intIdx
                 Case 16
                     Count = .gudtOutTable_1.Rows.Count
@@ -121,7 +116,7 @@ Partial Public Class mFrmMT1050
                 Case 17
                     Count = .gudtOutTable_1.Rows.Count
                     For intIdx = 0 To Count - 1
-                        Call subRowData_Syori(C_F設定, .gudtOutTable_1.Rows(intIdx))
+                        Call subRowData_Syori(17, .gudtOutTable_1.Rows(intIdx))
                     Next intIdx
                 Case 18
                     Count = .gudtOutTable_1.Rows.Count

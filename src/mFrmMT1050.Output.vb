@@ -140,7 +140,7 @@ Partial Public Class mFrmMT1050
 
                 'ｴﾗｰﾒｯｾｰｼﾞ表示
                 With gobjCommDB
-                    If .FncGET_MSG(C_F設定, C_F設定) = True Then
+                    If .FncGET_MSG(17, 17) = True Then
                         gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
                 End With
@@ -155,7 +155,7 @@ Partial Public Class mFrmMT1050
             If .chk1_1.Checked = False And .chk1_2.Checked = False Then
                 'ｴﾗｰﾒｯｾｰｼﾞ表示
                 With gobjCommDB
-                    If .FncGET_MSG(C_F設定, C_F設定) = True Then
+                    If .FncGET_MSG(17, 17) = True Then
                         gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
                 End With

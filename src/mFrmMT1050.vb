@@ -342,9 +342,8 @@ Partial Public Class mFrmMT1050
             .CntHP.mcntHP_NAME(8) = Format(glngIni担当者, "#0")
 
             If Len(mXml画面定義.Xmlプリンター.Trim) > 0 Then
-                ' C_担当者 is 11, so a non-blank printer name goes into header slot 11, after the
-                ' fixed slots 0 to 8.
-                .CntHP.mcntHP_NAME(C_担当者) = mXml画面定義.Xmlプリンター
+                ' A non-blank printer name goes into header slot 11, after the fixed slots 0 to 8.
+                .CntHP.mcntHP_NAME(11) = mXml画面定義.Xmlプリンター
             End If
 
             .CntHP.mcntHP_Disp()
