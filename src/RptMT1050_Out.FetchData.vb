@@ -734,11 +734,11 @@ Partial Public Class RptMT1050_Out
         mintI = mintI + 1
         ' After the increment, mintI equals the number of rows already filled. The first row
         ' reports 1 and the last reports mintDitailMax.
-        gcntFP.mcntFPintPbar(1) = mintI '作成レコード数
+        gcntFP.mcntFPintPbar(PBAR_VAL_VAL) = mintI '作成レコード数
 
         ' The redraw runs once for every fetched row, so its cost grows with the number of rows
         ' printed.
-        gcntFP.cntsubFP_Disp(6) 'frmMainを再描画する
+        gcntFP.cntsubFP_Disp(PBAR_REWRITE) 'frmMainを再描画する
 
         ' EOF False tells the report that this call produced a record, so FetchData runs again for
         ' the next one.

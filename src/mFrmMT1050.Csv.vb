@@ -38,7 +38,7 @@ Partial Public Class mFrmMT1050
             End If
         End With
         'ステータスバー表示
-        gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(5)
+        gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(DISP_MSG_FRM)
 
         'CSV書き出し処理
         'CSV項目設定
@@ -74,7 +74,7 @@ Partial Public Class mFrmMT1050
                         End If
                     End With
                     'ステータスバー表示
-                    gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(5)
+                    gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(DISP_MSG_FRM)
 
                     ' The last-used folder is saved only after both the headings and all rows have
                     ' been written, so a failed export keeps the previous folder.
@@ -88,7 +88,7 @@ Partial Public Class mFrmMT1050
                     gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                 End If
                 'ステータスバー表示
-                gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(5)
+                gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(DISP_MSG_FRM)
             End With
         ElseIf intStatus = 2 Then
             'ファイル重複
@@ -97,7 +97,7 @@ Partial Public Class mFrmMT1050
                     gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                 End If
                 'ステータスバー表示
-                gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(5)
+                gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(DISP_MSG_FRM)
             End With
         Else
             'エラー終了
@@ -106,7 +106,7 @@ Partial Public Class mFrmMT1050
                     gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                 End If
                 'ステータスバー表示
-                gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(5)
+                gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(DISP_MSG_FRM)
             End With
         End If
 
@@ -198,7 +198,7 @@ Partial Public Class mFrmMT1050
 
         'ステータスバー表示
         gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPintPbar(0) = gdtbMain.Rows.Count
-        gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPintPbar(1) = intCnt
+        gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPintPbar(PBAR_VAL_VAL) = intCnt
 
         fncCSV_Write_Item = True
 
@@ -209,10 +209,10 @@ Partial Public Class mFrmMT1050
             intCnt += 1   'ステータスバー用カウント
 
             'ステータスバー表示
-            gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPintPbar(1) = intCnt
+            gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPintPbar(PBAR_VAL_VAL) = intCnt
             ' The progress maximum is the row count and the position is the 1-based row being
             ' written.
-            gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(6)
+            gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(PBAR_REWRITE)
 
             strBuff = ""
 

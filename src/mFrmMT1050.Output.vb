@@ -15,10 +15,10 @@ Partial Public Class mFrmMT1050
 
         With gFrmﾌﾟﾘﾝﾄ範囲
             '初期化
-            .CntFP.mcntFPintPbar(1) = 0
-            .CntFP.cntsubFP_Disp(6)
+            .CntFP.mcntFPintPbar(PBAR_VAL_VAL) = 0
+            .CntFP.cntsubFP_Disp(PBAR_REWRITE)
             .CntFP.mcntFPstrMsg = ""
-            .CntFP.cntsubFP_Disp(5)
+            .CntFP.cntsubFP_Disp(DISP_MSG_FRM)
             ' Reset first, so that if no option is checked the value is 0 and not the one from an
             ' earlier run.
             gintRbnFlag1 = 0
@@ -43,7 +43,7 @@ Partial Public Class mFrmMT1050
                     '-----------------------
                     '   F10終了
                     '-----------------------
-                Case 1
+                Case C_F終了
                     ' The value is copied out before the print range form is closed.
                     glngIni担当者 = .glngIni担当者
                     .Close()
@@ -51,7 +51,7 @@ Partial Public Class mFrmMT1050
                     '-----------------------
                     '　プレビュー
                     '-----------------------
-                Case 5
+                Case C_F印刷
                     If fnc実行条件チェック() = True Then
                         Call sub顧客実行処理()
                         If mdecRec_Cnt > 0 Then
@@ -65,7 +65,7 @@ Partial Public Class mFrmMT1050
                     '-----------------------
                     '　印　刷
                     '-----------------------
-                Case 6
+                Case C_F即印刷
                     If fnc実行条件チェック() = True Then
                         Call sub顧客実行処理()
                         If mdecRec_Cnt > 0 Then
@@ -77,7 +77,7 @@ Partial Public Class mFrmMT1050
                     '-----------------------------------------
                     ' PDFファイル作成(Ｆ10)  -> ﾌｧｲﾙ名決定後Preview
                     '-----------------------------------------
-                Case 7
+                Case C_FＰＤＦ
                     If fnc実行条件チェック() = True Then
                         Call sub顧客実行処理()
 
@@ -90,7 +90,7 @@ Partial Public Class mFrmMT1050
                                     gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                                 End If
                             End With
-                            gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(5)
+                            gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(DISP_MSG_FRM)
                             ' Cancel or error shows only a message, and the report form is not
                             ' opened.
                             intResult = subPDFFile_Out()
@@ -104,13 +104,13 @@ Partial Public Class mFrmMT1050
                             With gobjCommDB
                                 gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPstrMsg = ""
                             End With
-                            .CntFP.cntsubFP_Disp(5)
+                            .CntFP.cntsubFP_Disp(DISP_MSG_FRM)
                         End If
                     End If
                     '-----------------------------------------
                     ' ＣＳＶファイル
                     '-----------------------------------------
-                Case 8
+                Case C_FＣＳＶ
                     If fnc実行条件チェック() = True Then
                         Call sub顧客実行処理()
 
@@ -119,7 +119,7 @@ Partial Public Class mFrmMT1050
                         Else
                             ' With no records, the message line is cleared and nothing is written.
                             .CntFP.mcntFPstrMsg = ""
-                            .CntFP.cntsubFP_Disp(5)
+                            .CntFP.cntsubFP_Disp(DISP_MSG_FRM)
                         End If
                     End If
             End Select
@@ -144,7 +144,7 @@ Partial Public Class mFrmMT1050
                         gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
                 End With
-                .CntFP.cntsubFP_Disp(5)
+                .CntFP.cntsubFP_Disp(DISP_MSG_FRM)
 
                 fnc実行条件チェック = False
 
@@ -159,7 +159,7 @@ Partial Public Class mFrmMT1050
                         gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
                 End With
-                .CntFP.cntsubFP_Disp(5)
+                .CntFP.cntsubFP_Disp(DISP_MSG_FRM)
 
                 fnc実行条件チェック = False
 
@@ -281,27 +281,27 @@ Partial Public Class mFrmMT1050
                         gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
                 End With
-                gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(5)
+                gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(DISP_MSG_FRM)
             Case 1  'キャンセルの場合
                 With gobjCommDB
                     If .FncGET_MSG(21, 21) = True Then
                         gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
-                    gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(5)
+                    gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(DISP_MSG_FRM)
                 End With
             Case 2
                 With gobjCommDB
                     If .FncGET_MSG(23, 23) = True Then
                         gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
-                    gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(5)
+                    gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(DISP_MSG_FRM)
                 End With
             Case Else
                 With gobjCommDB
                     If .FncGET_MSG(20, 20) = True Then
                         gFrmﾌﾟﾘﾝﾄ範囲.CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
-                    gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(5)
+                    gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(DISP_MSG_FRM)
                 End With
         End Select
 

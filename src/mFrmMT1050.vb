@@ -420,13 +420,13 @@ Partial Public Class mFrmMT1050
 
             ' These run after cntsubFP_Disp, so they change which keys respond without redrawing
             ' the footer, where F3, F13 and F17 were drawn as disabled.
-            .Fkey(1) = True
-            .Fkey(3) = True
-            .Fkey(5) = True
-            .Fkey(6) = True     '表示では帳票ソートは表示されませんが、即はソートします。
-            .Fkey(7) = True     ''項目追加
-            .Fkey(8) = True     ''項目追加
-            .Fkey(13) = True
+            .Fkey(C_F終了) = True
+            .Fkey(C_F中止) = True
+            .Fkey(C_F印刷) = True
+            .Fkey(C_F即印刷) = True     '表示では帳票ソートは表示されませんが、即はソートします。
+            .Fkey(C_FＰＤＦ) = True     ''項目追加
+            .Fkey(C_FＣＳＶ) = True     ''項目追加
+            .Fkey(C_F担当) = True
 
             .Fkey(C_F設定) = True
 
@@ -471,16 +471,14 @@ Partial Public Class mFrmMT1050
 
         With gFrmﾌﾟﾘﾝﾄ範囲
 
-            Dim l_cnt As Integer
-            l_cnt = 2
-            If .gudtラジオボックス項目Data(l_cnt).mintFlag = 1 Then
+            If .gudtラジオボックス項目Data(C_ﾗｼﾞｵ2).mintFlag = 1 Then
                 'アプリケーションコマンドを処理する
                 If gudtCommandData(1).mstrConnand = Nothing Then    '2009/12/11 追加
-                    .gudtラジオボックス項目Data(l_cnt).mblnchkNm6_Chk = True
+                    .gudtラジオボックス項目Data(C_ﾗｼﾞｵ2).mblnchkNm6_Chk = True
                 ElseIf Not IsNumeric(gudtCommandData(1).mstrConnand) Then    '2009/11/26 追加
-                    .gudtラジオボックス項目Data(l_cnt).mblnchkNm6_Chk = True
+                    .gudtラジオボックス項目Data(C_ﾗｼﾞｵ2).mblnchkNm6_Chk = True
                 ElseIf CInt(gudtCommandData(1).mstrConnand) = 0 Then    '2009/11/26 追加
-                    .gudtラジオボックス項目Data(l_cnt).mblnchkNm6_Chk = True
+                    .gudtラジオボックス項目Data(C_ﾗｼﾞｵ2).mblnchkNm6_Chk = True
 
                 Else
                     ' CInt rounds half to even, so "2.5" selects option 2 and "3.5" selects option
@@ -488,19 +486,19 @@ Partial Public Class mFrmMT1050
                     Select Case CInt(gudtCommandData(1).mstrConnand)
 
                         Case 1
-                            .gudtラジオボックス項目Data(l_cnt).mblnchkNm1_Chk = True
+                            .gudtラジオボックス項目Data(C_ﾗｼﾞｵ2).mblnchkNm1_Chk = True
                         Case 2
-                            .gudtラジオボックス項目Data(l_cnt).mblnchkNm2_Chk = True
+                            .gudtラジオボックス項目Data(C_ﾗｼﾞｵ2).mblnchkNm2_Chk = True
                         Case 3
-                            .gudtラジオボックス項目Data(l_cnt).mblnchkNm3_Chk = True
+                            .gudtラジオボックス項目Data(C_ﾗｼﾞｵ2).mblnchkNm3_Chk = True
                         Case 4
-                            .gudtラジオボックス項目Data(l_cnt).mblnchkNm4_Chk = True
+                            .gudtラジオボックス項目Data(C_ﾗｼﾞｵ2).mblnchkNm4_Chk = True
                         Case 5
-                            .gudtラジオボックス項目Data(l_cnt).mblnchkNm5_Chk = True
+                            .gudtラジオボックス項目Data(C_ﾗｼﾞｵ2).mblnchkNm5_Chk = True
                         Case 6
-                            .gudtラジオボックス項目Data(l_cnt).mblnchkNm6_Chk = True
+                            .gudtラジオボックス項目Data(C_ﾗｼﾞｵ2).mblnchkNm6_Chk = True
                         Case Else
-                            .gudtラジオボックス項目Data(l_cnt).mblnchkNm6_Chk = True
+                            .gudtラジオボックス項目Data(C_ﾗｼﾞｵ2).mblnchkNm6_Chk = True
                     End Select
                 End If
 
