@@ -1,5 +1,5 @@
 Imports System.Drawing.Printing
-Imports MyReport
+Imports DataDynamics.ActiveReports
 Partial Public Class RptMT1050_Out
     Inherits DataDynamics.ActiveReports.ActiveReport
 

@@ -1,8 +1,8 @@
 Option Strict Off
 Option Explicit On
 
-Imports ActiveReports
-Imports cntFkeyPanel
+Imports DataDynamics.ActiveReports
+Imports cntFkeyPanel86
 
 Partial Public Class mFrmMT1050
     Inherits System.Windows.Forms.Form

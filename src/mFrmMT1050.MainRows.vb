@@ -1,9 +1,9 @@
 Option Strict Off
 Option Explicit On 
 
-Imports ActiveReports
-Imports ActiveReports.Document
-Imports ActiveReportsExport
+Imports DataDynamics.ActiveReports
+Imports DataDynamics.ActiveReports.Document
+Imports DataDynamics.ActiveReports.Export.Pdf
 Imports MT1050.ModMT1050_Main
 Imports MT1050.cls共通処理
 
