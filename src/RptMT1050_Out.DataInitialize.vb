@@ -1,8 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports shData = MT1050.ModMT1050_Main
-
 Partial Public Class RptMT1050_Out
     Inherits DataDynamics.ActiveReports.ActiveReport
 
@@ -20,7 +18,7 @@ Partial Public Class RptMT1050_Out
     Private Sub RptMT1050_Out_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
 
         '総頁数が１ページの場合
-        If shData.gintIniTotalPage = 1 Then
+        If gintIniTotalPage = 1 Then
 
             ' Label6 is moved only when the report has a single page, the same case in which
             ' txtPage and Label5 are hidden below. Other page counts keep the designer position.

@@ -268,10 +268,8 @@ Partial Public Class mFrmMT1050
         ' this call.
         gobjCommDB.pfcCSV_Write_Main()
 
-        Dim strRtn As String
         Dim intRtn As Integer
 
-        strRtn = gobjCommDB.mstrCSV_Write_File_Name
         intRtn = gobjCommDB.mintCSV_Write_Status
         ' Status 0 is success, 1 is cancel and 2 is error; any other value shows message 20.
         Select Case intRtn

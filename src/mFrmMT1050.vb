@@ -521,7 +521,6 @@ Partial Public Class mFrmMT1050
 
         Dim sr As StreamReader
         Dim objResult As Object
-        Dim clsMsg As clsCommDB.mclsCommDB
 
         Dim structTemp As New mFrmMT1050.XmlData        '初期化用
 
@@ -549,11 +548,9 @@ Partial Public Class mFrmMT1050
             Catch ex As Exception
 
                 'メッセージテーブルより取得
-                clsMsg = gobjCommDB
-                If clsMsg.FncGET_MSG(90, 90) Then
-                    MsgBox(clsMsg.mstrMsg_1)    'C_EL
+                If gobjCommDB.FncGET_MSG(90, 90) Then
+                    MsgBox(gobjCommDB.mstrMsg_1)    'C_EL
                 End If
-                clsMsg = Nothing
                 sr.Close()
                 ' Close returns normally; Load then stops, as the form is closed.
                 Me.Enabled = True   ' Mono は無効のフォームを閉じない

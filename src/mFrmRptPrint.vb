@@ -129,17 +129,15 @@ Public Class mFrmRptPrint
     Private Sub rptmFrmRptPrint_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         With Me
-            With Me
-                .StartPosition = FormStartPosition.CenterScreen
-                .MaximizeBox = False
-                .MinimizeBox = False
-                .FormBorderStyle = FormBorderStyle.Fixed3D
-                .BringToFront()
-                .Viewer1.ReportViewer.Zoom = 0.83
-                ' Index 4 is removed before index 2, so index 2 still names the original tool.
-                .Viewer1.Toolbar.Tools.RemoveAt(4) '手～
-                .Viewer1.Toolbar.Tools.RemoveAt(2) '印刷ボタン
-            End With
+            .StartPosition = FormStartPosition.CenterScreen
+            .MaximizeBox = False
+            .MinimizeBox = False
+            .FormBorderStyle = FormBorderStyle.Fixed3D
+            .BringToFront()
+            .Viewer1.ReportViewer.Zoom = 0.83
+            ' Index 4 is removed before index 2, so index 2 still names the original tool.
+            .Viewer1.Toolbar.Tools.RemoveAt(4) '手～
+            .Viewer1.Toolbar.Tools.RemoveAt(2) '印刷ボタン
 
             Dim p_objTool印刷 As New DataDynamics.ActiveReports.Toolbar.Button
             With p_objTool印刷
