@@ -10,7 +10,7 @@ Partial Public Class RptMT1050_Out
     Private Sub Detail_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail.Format
         'しおり入れ
         Me.Detail.AddBookmark("(店舗：" & Me.lblH_TENPO_CD.Text & ")")
-        i += 1
+        mintDetailCnt += 1
     End Sub
 
     Private Function fnc月取得(ByVal dtmDate As Date, ByVal intMonth As Integer) As Integer

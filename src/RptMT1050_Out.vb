@@ -6,11 +6,10 @@ Partial Public Class RptMT1050_Out
     ''' <summary>
     ''' These counters are instance fields, so their values carry over between the report's
     ''' events within one run. They start fresh only when a new report object is created. mintI
-    ''' starts at 0 and i starts at 1, so code that uses both must allow for the one-step offset
-    ''' between them.
+    ''' counts the rows fetched, from 0; mintDetailCnt counts the details formatted, from 1.
     ''' </summary>
     Dim mintI As Integer = 0
-    Dim i As Integer = 1
+    Dim mintDetailCnt As Integer = 1
     ''' <summary>
     ''' Until assigned, mintGyo, mintDataMax, mintMaxPage and mintPage read as 0, the Integer
     ''' default.

@@ -11,7 +11,7 @@ Partial Public Class mFrmMT1050
 
         Dim FrmRptPrint As New mFrmRptPrint
         Dim intResult As Integer
-        Dim Frmﾌﾟﾘﾝﾄ範囲_Set As FrmMT1050_設定
+        Dim Frm設定 As FrmMT1050_設定
 
         With gFrmﾌﾟﾘﾝﾄ範囲
             '初期化
@@ -35,10 +35,10 @@ Partial Public Class mFrmMT1050
             Call subMainDataTable_Set()
             Select Case intフラグ
                 Case C_F設定
-                    Frmﾌﾟﾘﾝﾄ範囲_Set = New FrmMT1050_設定
-                    Frmﾌﾟﾘﾝﾄ範囲_Set.ShowDialog()
-                    Frmﾌﾟﾘﾝﾄ範囲_Set.Dispose()    ' Owns its message box (see FrmMT1050_Shown)
-                    Frmﾌﾟﾘﾝﾄ範囲_Set = Nothing
+                    Frm設定 = New FrmMT1050_設定
+                    Frm設定.ShowDialog()
+                    Frm設定.Dispose()    ' Owns its message box (see FrmMT1050_Shown)
+                    Frm設定 = Nothing
                     .CntFP.cntsubFP_Disp(1)
                     '-----------------------
                     '   F10終了
@@ -93,7 +93,7 @@ Partial Public Class mFrmMT1050
                             gFrmﾌﾟﾘﾝﾄ範囲.CntFP.cntsubFP_Disp(DISP_MSG_FRM)
                             ' Cancel or error shows only a message, and the report form is not
                             ' opened.
-                            intResult = subPDFFile_Out()
+                            intResult = fncPDFFile_Out()
 
                             If intResult = 0 Then
                                 gintPrintType = 3
@@ -257,7 +257,7 @@ Partial Public Class mFrmMT1050
     '　　　：1..キャンセルの場合
     '　　　：2..エラーの場合
     ' *******************************************************
-    Private Function subPDFFile_Out() As Integer
+    Private Function fncPDFFile_Out() As Integer
 
         gobjCommDB.mstrCSV_Write_Title = Replace(Replace(gHeaderTitle, "　", ""), " ", "") & "ＰＤＦ書出し"
         gobjCommDB.mstrCSV_Write_Path = gstrIniPDF_PATH

@@ -230,7 +230,7 @@ Partial Public Class mFrmMT1050
         '2010/05/07　起動時の担当者コードをセット
         glngIni担当者 = gobjCommDB.Xml初期設定.Xml担当者
         '2012/09/18 複数起動をセット
-        gintInt複数起動 = gobjCommDB.Xml初期設定.Xml複数起動
+        gintIni複数起動 = gobjCommDB.Xml初期設定.Xml複数起動
 
         gstrIniオラクル = gobjCommDB.Xml初期設定.Xmlオラクル  'Oracle使用可否
         'CSV読込PATH関連

@@ -8,7 +8,7 @@ Public Class mFrmRptPrint
 
     Const mstrPGMID As String = "mFrmRptPrint"
 
-    Private Sub mFrmRptPrint_get_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub mFrmRptPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The sequence must be fetched before any log line, because every log line formats
         ' mintPrintSEQ_999.
@@ -23,7 +23,7 @@ Public Class mFrmRptPrint
             Case 1
                 '**ログ**
 
-                Dim objThread As New Thread(AddressOf Thread1)
+                Dim objThread As New Thread(AddressOf subCreateRunThread)
                 ' The thread only marshals the report build back onto the UI thread through
                 ' Invoke. Load returns and logs before the preview is built.
                 objThread.IsBackground = True ' バックグラウンドスレッドでの実行
@@ -109,7 +109,7 @@ Public Class mFrmRptPrint
 
     End Sub
 
-    Private Sub Thread1()
+    Private Sub subCreateRunThread()
         ' execute report generation on main application thread
         Viewer1.Invoke(New CreatereportDelegate(AddressOf Me.subCreateRun))
     End Sub
@@ -126,7 +126,7 @@ Public Class mFrmRptPrint
         End If
     End Sub
 
-    Private Sub rptmFrmRptPrint_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub mFrmRptPrint_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         With Me
             .StartPosition = FormStartPosition.CenterScreen
@@ -185,7 +185,7 @@ Public Class mFrmRptPrint
 
     End Sub
 
-    Private Sub virPrtViewer_ToolClick(ByVal sender As Object, _
+    Private Sub Viewer1_ToolClick(ByVal sender As Object, _
 ByVal e As DataDynamics.ActiveReports.Toolbar.ToolClickEventArgs) Handles Viewer1.ToolClick
 
         If e.Tool.Id = 333 Then
