@@ -106,8 +106,8 @@ Partial Public Class RptMT1050_Out
 
         Fields.Add("MEM_URKEI_01")              '会員売上計
         ' Share fields are numbered by kind and month. 0xx is the sales share, 1xx the item-count
-        ' share and 2xx the customer-count share, with the last two digits as the month; 001 is
-        ' the January sales share. The totals use MEM_PER_0_TOTAL, MEM_PER_1_TOTAL and
+        ' share and 2xx the customer-count share, with the last two digits as the month slot; 001
+        ' is the entered month's sales share. The totals use MEM_PER_0_TOTAL, MEM_PER_1_TOTAL and
         ' MEM_PER_2_TOTAL instead.
         Fields.Add("MEM_PER_001")               '会員売上構成比
         Fields.Add("MEM_KOSU_01")               '会員個数計

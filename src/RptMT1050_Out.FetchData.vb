@@ -39,7 +39,7 @@ Partial Public Class RptMT1050_Out
             Me.Fields("H_TENPO_CD").Value = ""  '店舗コード編集
             ' A row whose TENPO is 99999 is the store-total row. Its code column is blanked and
             ' the fixed label is shown instead of a looked-up name. TENPO must convert with CInt,
-            ' or this test throws before any field is filled.
+            ' or this test throws before the store fields are filled.
             Me.Fields("H_TENPO_NM").Value = "店舗合計"
 
         Else

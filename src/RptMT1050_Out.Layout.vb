@@ -196,7 +196,7 @@ Partial Public Class RptMT1050_Out
         Me.TextBox13 = CType(Me.Detail.Controls(57), DataDynamics.ActiveReports.TextBox)
         Me.TextBox14 = CType(Me.Detail.Controls(58), DataDynamics.ActiveReports.TextBox)
         Me.TextBox15 = CType(Me.Detail.Controls(59), DataDynamics.ActiveReports.TextBox)
-        ' Member and non-member runs start every thirteen indices: member URKEI at 60, KOSU at 86,
+        ' Member and non-member runs start at these indices: member URKEI at 60, KOSU at 86,
         ' KSUU at 112, AVE at 138 and KTAN at 151, then non-member URKEI at 164, KOSU at 177, KSUU
         ' at 190, AVE at 203 and KTAN at 216. Inserting one control anywhere before the last run
         ' moves every later start by one.

@@ -979,8 +979,9 @@ Partial Public Class RptMT1050_Out
                     Me.lbl11.Visible = True     '項目
 
                     ' The option name is picked by gintRbnFlag1 from 1 to 4, joined to the group
-                    ' name by two spaces. For example, group "区分" with option "全件" prints "区分
-                    ' 全件". Any other flag value leaves lbl11 visible with the text it already had.
+                    ' name by two spaces. For example, group "区分" with option "全件" prints
+                    ' "区分  全件". Any other flag value leaves lbl11 visible with the text it
+                    ' already had.
                     If gintRbnFlag1 = 1 Then
                         Me.lbl11.Text = gudtラジオボックス項目Data(i).mstrGbxNm & Space(2) & gudtラジオボックス項目Data(i).mstrchkNm1
 

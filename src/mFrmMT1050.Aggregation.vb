@@ -88,8 +88,7 @@ Partial Public Class mFrmMT1050
             .gPara基本(12).blnWhereFlag = True
             .gPara基本(12).lngFrom = 1
             ' 9999999999999 is larger than Integer.MaxValue (2147483647). lngFrom and lngTo must
-            ' stay a 64-bit type, or the implicit conversion under Option Strict Off fails at run
-            ' time.
+            ' stay a 64-bit type, or this constant no longer compiles.
             .gPara基本(12).lngTo = 9999999999999
             ' The dialog is modal, so execution waits here until it closes. The parameters must be
             ' set before this call, and the output row count can only be read after it returns.

@@ -284,7 +284,7 @@ Partial Public Class mFrmMT1050
         Dim strKYAKUSUU As String
         Dim strURKEI As String
 
-        ' Index 0 selects the ALL_ _TOTAL columns. Indexes 1-12 select the two-digit slots such as
+        ' Index 0 selects the ALL_*_TOTAL columns. Indexes 1-12 select the two-digit slots such as
         ' ALL_KOSU_12 or ALL_URKEI_01, slot nn being nn-1 months before the entered date.
         If intIdx = 0 Then
             strKOSU = "ALL_KOSU_TOTAL"
