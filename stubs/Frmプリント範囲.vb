@@ -1,4 +1,5 @@
-' Stand-in for the outside print-range screen Frmプリント範囲, laid out from the screen definition.
+' Stand-in for the outside print-range screen Frmプリント範囲, laid out from the screen definition,
+' with its operator-code dialog mFrm担当者 (Shift+F1).
 Namespace Frmプリント範囲
     Public Class mFrmプリント範囲
         Inherits System.Windows.Forms.Form

@@ -1,5 +1,5 @@
-' Stand-in for the outside common library clsCommDB (settings file, database, messages, log,
-' CSV dialog and writer). The database is the PostgreSQL stand-in of stubs/db.
+' Stand-in for the outside common library clsCommDB (settings file, database, messages, DB date,
+' print sequence, log, save-file dialog for CSV and PDF, CSV writer). The database is the PostgreSQL stand-in of stubs/db.
 Imports Npgsql
 
 Namespace clsCommDB

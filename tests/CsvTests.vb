@@ -3,19 +3,6 @@ Imports Frmプリント範囲
 ''' <summary>F8 ＣＳＶ: 12か月の集計と CSV ファイル。期待値は見本データを SQL で別に集計したもの。</summary>
 Public Class CsvTests
 
-    'ファイル選択に画面を出さず答える
-    Private Class TestCommDB
-        Inherits clsCommDB.mclsCommDB
-        Public mstrAnswer As String       'Nothing は取消
-        Public mintAsked As Integer
-        Protected Overrides Function fncファイル選択(ByVal dlg As SaveFileDialog) As DialogResult
-            mintAsked += 1
-            If mstrAnswer Is Nothing Then Return DialogResult.Cancel
-            dlg.FileName = mstrAnswer
-            Return DialogResult.OK
-        End Function
-    End Class
-
     Private mobjDB As TestCommDB
     Private mstrFooter As String
     Private mdtbMain As DataTable
@@ -90,9 +77,8 @@ Public Class CsvTests
         Dim lst As New List(Of String) From {"売上分析表(MT1050)", "",
             "店舗,店舗名称," & String.Concat(Enumerable.Range(0, 12).Select(Function(m) dtm.AddMonths(m - 11).Month & "月,,,")) & "合計,,"}
         For Each intTenpo As Integer In dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).Distinct.OrderBy(Function(t) t)
-            Dim intT As Integer = intTenpo
-            Dim rows = dt.Rows.Cast(Of DataRow).Where(Function(r) CInt(r(0)) = intT)
-            Dim str As String = If(intT = 99999, ",店舗合計", intT & "," & rows.First()(5))
+            Dim rows = dt.Rows.Cast(Of DataRow).Where(Function(r) CInt(r(0)) = intTenpo)
+            Dim str As String = If(intTenpo = 99999, ",店舗合計", intTenpo & "," & rows.First()(5))
             Dim decTotal(2) As Decimal
             For m As Integer = 11 To 0 Step -1
                 Dim intM As Integer = m

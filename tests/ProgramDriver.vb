@@ -79,11 +79,24 @@ Public Module ProgramDriver
                          End Sub)
         End Sub
 
-        ''' <summary>フォーム(既定はプリント範囲画面)へキーを押す(KeyPreview の KeyDown)。</summary>
-        Public Sub PressKey(ByVal key As Keys, Optional ByVal frm As Form = Nothing)
+        ''' <summary>フォームやビューア(既定はプリント範囲画面)へキーを押す(KeyPreview の KeyDown)。</summary>
+        Public Sub PressKey(ByVal key As Keys, Optional ByVal ctl As Control = Nothing)
             GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance) _
-                .Invoke(If(frm, gFrmﾌﾟﾘﾝﾄ範囲), New Object() {New KeyEventArgs(key)})
+                .Invoke(If(ctl, gFrmﾌﾟﾘﾝﾄ範囲), New Object() {New KeyEventArgs(key)})
         End Sub
+    End Class
+
+    'ファイル選択に画面を出さず答える
+    Public Class TestCommDB
+        Inherits clsCommDB.mclsCommDB
+        Public mstrAnswer As String       'Nothing は取消
+        Public mintAsked As Integer
+        Protected Overrides Function fncファイル選択(ByVal dlg As SaveFileDialog) As DialogResult
+            mintAsked += 1
+            If mstrAnswer Is Nothing Then Return DialogResult.Cancel
+            dlg.FileName = mstrAnswer
+            Return DialogResult.OK
+        End Function
     End Class
 
     Public Function OpenForm(Of T As Form)() As T
@@ -101,9 +114,8 @@ Public Module ProgramDriver
     End Function
 
     Private Function MessageText(ByVal frm As Form) As String
-        For Each fld As FieldInfo In frm.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance)
-            If fld.Name = "msgbox_text" Then Return CStr(fld.GetValue(frm))
-        Next
+        Dim fld As FieldInfo = frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If fld IsNot Nothing Then Return CStr(fld.GetValue(frm))
         Return frm.Text
     End Function
 

@@ -5,16 +5,6 @@ Imports DataDynamics.ActiveReports.Document
 ''' <summary>F5 表示、F6 即印字、F7 ＰＤＦ: 帳票 RptMT1050_Out とその規則。</summary>
 Public Class ReportTests
 
-    'ファイル選択に画面を出さず答える
-    Private Class TestCommDB
-        Inherits clsCommDB.mclsCommDB
-        Public mstrAnswer As String
-        Protected Overrides Function fncファイル選択(ByVal dlg As SaveFileDialog) As DialogResult
-            dlg.FileName = mstrAnswer
-            Return DialogResult.OK
-        End Function
-    End Class
-
     Private mobjDB As New TestCommDB With {.mstrAnswer = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".pdf")}
 
     '画面で act を行い(F キーの仕事はその中で終わる)、F1 で閉じる
@@ -44,7 +34,7 @@ Public Class ReportTests
     Public Sub F5で店舗ごとの頁のプレビューを出しF1で閉じる()
         If ChildRun(Me) Then Return
         Dim lstPages As List(Of Page) = Nothing
-        Dim lstRows As New List(Of String())
+        Dim lstRows As List(Of String()) = Nothing
         Dim strSum As String = Nothing
         subRun(Sub(d, f)
                    d.When(Function() OpenForm(Of mFrmRptPrint)() IsNot Nothing AndAlso
@@ -60,8 +50,7 @@ Public Class ReportTests
                                   cmd.Parameters.AddWithValue("t", CInt(Format(dtm, "yyyyMMdd")))
                                   strSum = Format(cmd.ExecuteScalar, "####,##0")
                               End Using
-                              GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
-                                  .Invoke(vwr, New Object() {New KeyEventArgs(Keys.F1)})
+                              d.PressKey(Keys.F1, vwr)
                           End Sub)
                    d.PressKey(Keys.F5)
                End Sub)
@@ -173,13 +162,13 @@ Public Class ReportTests
             Dim rpt As RptMT1050_Out = fncReport(CInt(objCase(0)), New List(Of Dictionary(Of String, String)))
             Dim ph As Section = rpt.Sections("PageHeader")
             '余白 0.35 インチ(レイアウトの PageSettings)
-            Dim fnc As Func(Of Integer, String) =
+            Dim fncHeaderText As Func(Of Integer, String) =
                 Function(i) rpt.Document.Pages(1).Items.Where(Function(it) Math.Abs(it.X - 0.35 - ph.Controls(i).Left) < 0.001 AndAlso Math.Abs(it.Y - 0.35 - ph.Controls(i).Top) < 0.001) _
                     .Select(Function(it) it.Text).FirstOrDefault
-            Assert.Equal(objCase(1), fnc(8))      'txtPage
-            Assert.Equal(objCase(2), fnc(9))      'txtTotalPage
-            Assert.Equal(objCase(3), fnc(10) = "/")
-            Assert.Equal("頁", fnc(11))
+            Assert.Equal(objCase(1), fncHeaderText(8))      'txtPage
+            Assert.Equal(objCase(2), fncHeaderText(9))      'txtTotalPage
+            Assert.Equal(objCase(3), fncHeaderText(10) = "/")
+            Assert.Equal("頁", fncHeaderText(11))
         Next
     End Sub
 

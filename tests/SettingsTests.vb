@@ -8,22 +8,22 @@ Public Class SettingsTests
     <Fact>
     Public Sub 設定画面はパスワードが違えば閉じ正しければF1まで開いている()
         If ChildRun(Me) Then Return
-        Dim blnOpen As Func(Of Boolean) = Function() OpenForm(Of FrmMT1050_設定)() IsNot Nothing
+        Dim fnc設定画面表示中 As Func(Of Boolean) = Function() OpenForm(Of FrmMT1050_設定)() IsNot Nothing
         Dim drv = RunProgram(
             Sub(d)
                 d.OnForm(Of mFrmプリント範囲)(Sub(f) d.PressKey(Keys.F5 Or Keys.Shift))
                 d.Answer(Of FrmPassWord.mFrmPassWord)("9")
                 d.OnMessage()
-                d.When(Function() Not blnOpen(), Sub() d.PressKey(Keys.F5 Or Keys.Shift))
+                d.When(Function() Not fnc設定画面表示中(), Sub() d.PressKey(Keys.F5 Or Keys.Shift))
                 d.Answer(Of FrmPassWord.mFrmPassWord)("1234")   ' 設定ファイルの XmlSuperPassWord
-                d.When(Function() blnOpen() AndAlso OpenForm(Of FrmPassWord.mFrmPassWord)() Is Nothing,
+                d.When(Function() fnc設定画面表示中() AndAlso OpenForm(Of FrmPassWord.mFrmPassWord)() Is Nothing,
                        Sub()
                            d.PressKey(Keys.F3, OpenForm(Of FrmMT1050_設定)())
                            d.PressKey(Keys.F12, OpenForm(Of FrmMT1050_設定)())
-                           Assert.True(blnOpen())
+                           Assert.True(fnc設定画面表示中())
                            d.PressKey(Keys.F1, OpenForm(Of FrmMT1050_設定)())
                        End Sub)
-                d.When(Function() Not blnOpen(), Sub() d.PressKey(Keys.F1))
+                d.When(Function() Not fnc設定画面表示中(), Sub() d.PressKey(Keys.F1))
             End Sub)
         Assert.Equal({"パスワードが違います。処理を終了します。"}, drv.Messages)
     End Sub

@@ -235,8 +235,8 @@ Namespace DataDynamics.ActiveReports
             '頁番号(SummaryRunning.All = 通し番号)と総頁数
             For i As Integer = 0 To Document.Pages.Count - 1
                 For Each it As Document.PageItem In Document.Pages(i).Items
-                    If it.mintPageNo = 1 Then it.Text = CStr(i + 1)
-                    If it.mintPageNo = 2 Then it.Text = CStr(Document.Pages.Count)
+                    If it.mintPageField = 1 Then it.Text = CStr(i + 1)
+                    If it.mintPageField = 2 Then it.Text = CStr(Document.Pages.Count)
                 Next
             Next
             Document.subChanged()
@@ -270,7 +270,7 @@ Namespace DataDynamics.ActiveReports
                     .FontSize = If(c.msngFontSize > 0, c.msngFontSize, msngFontSize), .Bold = c.mblnBold, .Align = c.mstrAlign}
                 If TypeOf c Is TextBox Then
                     it.Text = CType(c, TextBox).Text
-                    If CType(c, TextBox).mstrSummaryType = "PageCount" Then it.mintPageNo = If(CType(c, TextBox).SummaryRunning = SummaryRunning.All, 1, 2)
+                    If CType(c, TextBox).mstrSummaryType = "PageCount" Then it.mintPageField = If(CType(c, TextBox).SummaryRunning = SummaryRunning.All, 1, 2)
                 ElseIf TypeOf c Is Label Then
                     it.Text = CType(c, Label).Text
                 End If
@@ -290,7 +290,7 @@ Namespace DataDynamics.ActiveReports.Document
         Public FontSize As Single
         Public Bold As Boolean
         Public Align As String
-        Friend mintPageNo As Integer
+        Friend mintPageField As Integer   '1 頁番号 2 総頁数
     End Class
 
     Public Class Page
